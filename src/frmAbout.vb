@@ -1,4 +1,4 @@
-Partial Public Class frmAbout
+Partial Public Class SplashScreen
 
     Private Sub frmAbout_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 

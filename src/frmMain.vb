@@ -101,7 +101,8 @@ Public Class frmMain
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Lizenzen As String = ""
         ' A read-only box with shortcuts off and the demo menu in place of the standard one blocks
-        ' copying the output.
+        ' copying the output. Mono gives every TextBox a standard menu that would take precedence.
+        txtOut.ContextMenu = Nothing
         txtOut.ContextMenuStrip = ContextMenuDemo
         txtOut.ShortcutsEnabled = False
         txtOut.ReadOnly = True
