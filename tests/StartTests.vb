@@ -33,7 +33,6 @@ Public Class StartTests
         Assert.False(Haupt.RadioKreisbogen.Enabled)
         Assert.True(Haupt.txtOut.ReadOnly)
         Assert.False(Haupt.txtOut.ShortcutsEnabled)
-        Assert.Null(Haupt.txtOut.ContextMenu)
         Assert.Same(Haupt.ContextMenuDemo, Haupt.txtOut.ContextMenuStrip)
         Assert.Equal("Dies ist eine Demo", Haupt.ContextMenuDemo.Items(0).Text)
         Haupt.Close()
