@@ -41,11 +41,11 @@ Public Class AddressLetter
             'Somit können sowohl Zahleneingaben als Double als auch als String erfolgen
 
             If VarType(value) = VariantType.String Then
-                ' Dots become commas before CDbl, which reads by the current culture, so string
-                ' input assumes a comma decimal separator. An empty or non-numeric string throws
-                ' instead of leaving the value unset.
-                value = Replace(value, ".", ",")
-                _Value = CDbl(value)
+                ' Commas become dots and the invariant culture reads the value, so a comma and a dot
+                ' both work whatever the current culture. An empty or non-numeric string throws a
+                ' FormatException instead of leaving the value unset.
+                value = CStr(value).Replace(",", ".")
+                _Value = Double.Parse(value, Globalization.CultureInfo.InvariantCulture)
             Else
                 ' Assigning Nothing stores 0 here, so a letter once set can never become invalid
                 ' again.
@@ -73,6 +73,15 @@ Public Class AddressLetter
             _Format = value
         End Set
     End Property
+
+    ''' <summary>
+    ''' Copy with its own value, so setting one leaves the other unchanged.
+    ''' </summary>
+    Public Function Clone() As AddressLetter
+
+        Return CType(Me.MemberwiseClone(), AddressLetter)
+
+    End Function
 
     Public Overrides Function ToString() As String
 

@@ -148,12 +148,34 @@ Public Class Arbeitsschritt
     End Property
 
     ''' <summary>
-    ''' Shallow copy: the clone shares every AddressLetter and the ClassComment with the original,
-    ''' so changing PointX.Value on one changes both.
+    ''' Deep copy: the clone has its own AddressLetters and ClassComment, so changing PointX.Value
+    ''' on one leaves the other unchanged.
     ''' </summary>
     Public Function Clone() As Object
 
-        Return Me.MemberwiseClone()
+        Dim Kopie As Arbeitsschritt = CType(Me.MemberwiseClone(), Arbeitsschritt)
+
+        Kopie._Comment = New ClassComment
+        Kopie._Comment.Value = _Comment.Value
+        Kopie._SatzNr = _SatzNr.Clone
+        Kopie._MCode = _MCode.Clone
+        Kopie._GCode = _GCode.Clone
+        Kopie._PointX = _PointX.Clone
+        Kopie._PointY = _PointY.Clone
+        Kopie._PointZ = _PointZ.Clone
+        Kopie._WinkelYA = _WinkelYA.Clone
+        Kopie._WinkelXB = _WinkelXB.Clone
+        Kopie._PointI = _PointI.Clone
+        Kopie._PointJ = _PointJ.Clone
+        Kopie._PointK = _PointK.Clone
+        Kopie._PointU = _PointU.Clone
+        Kopie._PointV = _PointV.Clone
+        Kopie._PointW = _PointW.Clone
+        Kopie._Radius = _Radius.Clone
+        Kopie._Spindel = _Spindel.Clone
+        Kopie._Vorschub = _Vorschub.Clone
+        Kopie._Tool = _Tool.Clone
+        Return Kopie
 
     End Function
 
@@ -250,8 +272,9 @@ Public Class Arbeitsschritt
     End Function
 
     ''' <summary>
-    ''' Only a single space separates tokens, not tabs. Doubled, leading or trailing spaces produce
-    ''' empty tokens that still go to ParseToc. Values already set on this object are kept, so
+    ''' A line starting with % is a comment as a whole. Otherwise spaces (not tabs) separate the
+    ''' tokens, and the empty tokens of doubled, leading or trailing spaces are skipped, so an empty
+    ''' line is read without a value. Values already set on this object are kept, so
     ''' parsing into a used object merges the lines. On False, the tokens read before the failure
     ''' stay stored.
     ''' </summary>
@@ -268,6 +291,12 @@ Public Class Arbeitsschritt
         parseString = ""
         parseCh = Nothing
 
+        'Kommentarzeile, wie ToString sie schreibt
+        If Line.StartsWith("%") Then
+            Me.Comment.Value = Mid(Line, 2)
+            Return True
+        End If
+
         'Tokenize
         For i As Integer = 1 To Line.Length
 
@@ -280,7 +309,7 @@ Public Class Arbeitsschritt
                     parseString = parseString.Trim
 
                     'Geparsten String prüfen und verwerten
-                    If Not ParseToc(parseString) Then
+                    If parseString <> "" AndAlso Not ParseToc(parseString) Then
                         Return False
                     End If
 
@@ -298,7 +327,7 @@ Public Class Arbeitsschritt
         parseString = parseString.Trim
 
         'ParseToc -> Boolean
-        Return Me.ParseToc(parseString)
+        Return parseString = "" OrElse Me.ParseToc(parseString)
 
     End Function
 
@@ -315,43 +344,55 @@ Public Class Arbeitsschritt
         AddressChar = CChar(UCase(Left(TocString, 1)))
         Obj = Mid(TocString, 2)
 
-        ' Only N M G T X Y Z I J K F S R are accepted. A, B, U, V, W and a leading % go to Case
-        ' Else, even though ToString writes them.
-        Select Case AddressChar
-            Case "N"
-                ' The value goes through AddressLetter.Value, so a letter with no number throws
-                ' here rather than returning False.
-                Me.SatzNr.Value = Obj
-            Case "M"
-                Me.MCode.Value = Obj
-            Case "G"
-                Me.GCode.Value = Obj
-            Case "T"
-                Me.Tool.Value = Obj
-            Case "X"
-                Me.PointX.Value = Obj
-            Case "Y"
-                Me.PointY.Value = Obj
-            Case "Z"
-                Me.PointZ.Value = Obj
-            Case "I"
-                Me.PointI.Value = Obj
-            Case "J"
-                Me.PointJ.Value = Obj
-            Case "K"
-                Me.PointK.Value = Obj
-            Case "F"
-                Me.Vorschub.Value = Obj
-            Case "S"
-                Me.Spindel.Value = Obj
-            Case "R"
-                Me.Radius.Value = Obj
-            Case Else
-                ' A modal message box is shown for each rejected token, and parsing of the line
-                ' stops.
-                MsgBox("Unbekante Anweisung im Quelltext gefunden: " & TocString & " in Zeile " & Me.SatzNr.ToString, MsgBoxStyle.Critical)
-                Return False
-        End Select
+        ' Every letter that ToString writes is accepted; a comment line is taken by Parse.
+        Try
+            Select Case AddressChar
+                Case "N"
+                    Me.SatzNr.Value = Obj
+                Case "M"
+                    Me.MCode.Value = Obj
+                Case "G"
+                    Me.GCode.Value = Obj
+                Case "T"
+                    Me.Tool.Value = Obj
+                Case "X"
+                    Me.PointX.Value = Obj
+                Case "Y"
+                    Me.PointY.Value = Obj
+                Case "Z"
+                    Me.PointZ.Value = Obj
+                Case "I"
+                    Me.PointI.Value = Obj
+                Case "J"
+                    Me.PointJ.Value = Obj
+                Case "K"
+                    Me.PointK.Value = Obj
+                Case "F"
+                    Me.Vorschub.Value = Obj
+                Case "S"
+                    Me.Spindel.Value = Obj
+                Case "R"
+                    Me.Radius.Value = Obj
+                Case "A"
+                    Me.WinkelYA.Value = Obj
+                Case "B"
+                    Me.WinkelXB.Value = Obj
+                Case "U"
+                    Me.PointU.Value = Obj
+                Case "V"
+                    Me.PointV.Value = Obj
+                Case "W"
+                    Me.PointW.Value = Obj
+                Case Else
+                    ' A modal message box is shown for each rejected token, and parsing of the line
+                    ' stops.
+                    MsgBox("Unbekante Anweisung im Quelltext gefunden: " & TocString & " in Zeile " & Me.SatzNr.ToString, MsgBoxStyle.Critical)
+                    Return False
+            End Select
+        Catch ex As FormatException
+            'Wert ist keine Zahl
+            Return False
+        End Try
 
         Return True
 

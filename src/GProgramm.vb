@@ -26,7 +26,8 @@ Public Class GProgramm
 
     ''' <summary>
     ''' Liest das Programm ein und ersetzt ein zuvor gelesenes. Leerzeilen entfallen, eine Zeile
-    ''' mit % ist ein Kommentar. False, wenn die Datei oder eine Zeile nicht lesbar ist.
+    ''' mit % ist ein Kommentar (Arbeitsschritt.Parse). False, wenn die Datei oder eine Zeile nicht
+    ''' lesbar ist.
     ''' </summary>
     Public Function LoadFile(FileName As String) As Boolean
 
@@ -39,15 +40,11 @@ Public Class GProgramm
                 If Zeile = "" Then Continue For
 
                 Dim Satz As New Arbeitsschritt
-                If Zeile.StartsWith("%") Then
-                    Satz.Comment.Value = Zeile.Substring(1)
-                ElseIf Not Satz.Parse(Zeile) Then
-                    Return False
-                End If
+                If Not Satz.Parse(Zeile) Then Return False
                 _Saetze.Add(Satz)
             Next
         Catch ex As Exception
-            'Datei nicht lesbar oder Wert keine Zahl
+            'Datei nicht lesbar
             Return False
         End Try
 
@@ -160,12 +157,18 @@ Public Class GProgramm
             Liste.Add(Schritt)
         Next
 
-        'Vorschub, Spindel, Werkzeug und M-Funktion gelten ab der ersten Geraden, Z ist ein Endpunkt
+        'Vorschub, Spindel, Werkzeug und M-Funktion gelten ab der ersten Geraden, Z, U, V, W, A und B
+        'sind Endpunkte
         Uebernehmen(Satz.MCode, Liste(0).MCode)
         Uebernehmen(Satz.Tool, Liste(0).Tool)
         Uebernehmen(Satz.Vorschub, Liste(0).Vorschub)
         Uebernehmen(Satz.Spindel, Liste(0).Spindel)
         Uebernehmen(Satz.PointZ, Liste(Liste.Count - 1).PointZ)
+        Uebernehmen(Satz.PointU, Liste(Liste.Count - 1).PointU)
+        Uebernehmen(Satz.PointV, Liste(Liste.Count - 1).PointV)
+        Uebernehmen(Satz.PointW, Liste(Liste.Count - 1).PointW)
+        Uebernehmen(Satz.WinkelYA, Liste(Liste.Count - 1).WinkelYA)
+        Uebernehmen(Satz.WinkelXB, Liste(Liste.Count - 1).WinkelXB)
 
         Return Liste
 
@@ -206,6 +209,11 @@ Public Class GProgramm
         Uebernehmen(Satz.PointI, Neu.PointI)
         Uebernehmen(Satz.PointJ, Neu.PointJ)
         Uebernehmen(Satz.PointK, Neu.PointK)
+        Uebernehmen(Satz.PointU, Neu.PointU)
+        Uebernehmen(Satz.PointV, Neu.PointV)
+        Uebernehmen(Satz.PointW, Neu.PointW)
+        Uebernehmen(Satz.WinkelYA, Neu.WinkelYA)
+        Uebernehmen(Satz.WinkelXB, Neu.WinkelXB)
         Uebernehmen(Satz.Radius, Neu.Radius)
         Uebernehmen(Satz.Tool, Neu.Tool)
         Uebernehmen(Satz.Vorschub, Neu.Vorschub)

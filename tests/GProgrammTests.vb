@@ -42,14 +42,14 @@ Public Class GProgrammTests
 
     <Fact>
     Public Sub Y_wird_A_und_der_Kreisbogen_wird_zu_Geraden()
-        Assert.True(Laden("teil.nc", "%Teil", "", "N5 G1 X10 Y5 F100", "G3 X0 Y15 I-10 J0"))
+        Assert.True(Laden("teil.nc", "%Teil", "", "N5 G1 X10 Y5 F100", "G3 X0 Y15 I-10 J0 W2"))
         Programm.AchsenAuswahl = GProgramm.AchsenAuswahlConst.Achse_YA
 
         Assert.True(Programm.CodeGenerator())
         Assert.Equal({"%Teil",
                       "N10 G1 X10.0000 A5.0000 F100",
                       "N20 G1 X7.0711 A12.0711",
-                      "N30 G1 X0.0000 A15.0000"}, Ausgabe("teil_neu.nc"))
+                      "N30 G1 X0.0000 A15.0000 W2.0000"}, Ausgabe("teil_neu.nc"))
     End Sub
 
     <Fact>
@@ -86,6 +86,28 @@ Public Class GProgrammTests
 
         Assert.True(Programm.CodeGenerator())
         Assert.Equal({"N10 M30"}, Ausgabe("zweites_neu.nc"))
+    End Sub
+
+    <Fact>
+    Public Sub Ein_geschriebenes_Programm_wird_wieder_gelesen()
+        Assert.True(Laden("teil.nc", "%Teil Kopf", "G1  X10 Y5 U1"))
+        Programm.AchsenAuswahl = GProgramm.AchsenAuswahlConst.Achse_YA
+        Assert.True(Programm.CodeGenerator())
+
+        Assert.True(Programm.LoadFile(Path.Combine(Ordner, "teil_neu.nc")))
+        Programm.AchsenAuswahl = GProgramm.AchsenAuswahlConst.Achse_XB
+        Assert.True(Programm.CodeGenerator())
+        Assert.Equal({"%Teil Kopf", "N10 G1 B10.0000 A5.0000 U1.0000"}, Ausgabe("teil_neu_neu.nc"))
+    End Sub
+
+    <Fact>
+    Public Sub Punkt_und_Komma_gelten_auch_in_einer_englischen_Kultur()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+        Assert.True(Laden("teil.nc", "G1 X10.5 Y2,5"))
+        Programm.AchsenAuswahl = GProgramm.AchsenAuswahlConst.Achse_YA
+
+        Assert.True(Programm.CodeGenerator())
+        Assert.Equal({"N10 G1 X10.5000 A2.5000"}, Ausgabe("teil_neu.nc"))
     End Sub
 
     <Fact>
