@@ -273,8 +273,8 @@ Public Class Arbeitsschritt
 
     ''' <summary>
     ''' A line starting with % is a comment as a whole. Otherwise spaces (not tabs) separate the
-    ''' tokens, and the empty tokens of doubled, leading or trailing spaces are skipped, so an empty
-    ''' line is read without a value. Values already set on this object are kept, so
+    ''' tokens, and ParseToc skips the empty tokens of doubled, leading or trailing spaces, so an
+    ''' empty line is read without a value. Values already set on this object are kept, so
     ''' parsing into a used object merges the lines. On False, the tokens read before the failure
     ''' stay stored.
     ''' </summary>
@@ -309,7 +309,7 @@ Public Class Arbeitsschritt
                     parseString = parseString.Trim
 
                     'Geparsten String prüfen und verwerten
-                    If parseString <> "" AndAlso Not ParseToc(parseString) Then
+                    If Not ParseToc(parseString) Then
                         Return False
                     End If
 
@@ -327,7 +327,7 @@ Public Class Arbeitsschritt
         parseString = parseString.Trim
 
         'ParseToc -> Boolean
-        Return parseString = "" OrElse Me.ParseToc(parseString)
+        Return Me.ParseToc(parseString)
 
     End Function
 
@@ -340,6 +340,9 @@ Public Class Arbeitsschritt
         'Die einzelnen Bestandteile in Arbeitsschritt auf Basis der Adresszeichen abspeichern
         Dim AddressChar As Char
         Dim Obj As String
+
+        'Leeres Token aus doppelten, führenden oder abschließenden Leerzeichen
+        If TocString = "" Then Return True
 
         AddressChar = CChar(UCase(Left(TocString, 1)))
         Obj = Mid(TocString, 2)
