@@ -22,8 +22,7 @@ Public Class frmMain
 
                 ' False still means generation ran through, and the message warns that the output
                 ' may contain errors.
-                Dim Reault As Boolean = Me.GProgramm.CodeGenerator()
-                If Reault = True Then
+                If Me.GProgramm.CodeGenerator() = True Then
                     MsgBox("Ausgabedatei erfolgreich generiert!", MsgBoxStyle.Information)
                 Else
                     MsgBox("Während der Programm-Generierung ist mindestens 1 Fehler aufgetreten." & vbNewLine & _
