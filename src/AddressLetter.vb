@@ -85,12 +85,9 @@ Public Class AddressLetter
 
     Public Overrides Function ToString() As String
 
-        Dim tmpStr As String
-        tmpStr = Format(_Value, _Format)
-
         ' Commas from Format are turned back into dots, so output always uses a dot. For example,
         ' 12.5 with "0.0000" gives "X12.5000".
-        Return _AddressLetter & tmpStr.Replace(",", ".")
+        Return _AddressLetter & Format(_Value, _Format).Replace(",", ".")
 
     End Function
 

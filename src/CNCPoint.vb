@@ -57,13 +57,10 @@ Public Class CNCPoint
 
     Public Overrides Function ToString() As String
 
-        Dim result As String
-        result = ""
         ' Only X and Y are written, separated by a tab, and Z is left out. The & conversion
         ' follows the current culture, so the decimal separator can be a comma, unlike
         ' AddressLetter output.
-        result = _X & vbTab & _Y
-        Return result
+        Return _X & vbTab & _Y
 
     End Function
 
