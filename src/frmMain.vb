@@ -38,7 +38,8 @@ Public Class frmMain
 
     ''' <summary>
     ''' Digits, backspace and the comma pass; every other key is discarded by setting KeyChar to
-    ''' Chr(0). The comma is let through because it is turned into a point before parsing.
+    ''' ControlChars.NullChar. The comma is let through because it is turned into a point before
+    ''' parsing.
     ''' </summary>
     Private Sub txtDurchmesser_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles _
             txtDurchmesser.KeyPress
@@ -49,14 +50,14 @@ Public Class frmMain
         'Tasten von 0 bis 9, sowie Backspace 
         ' werden durchgelassen        
         If (Taste >= "0"c AndAlso Taste <= "9"c) _
-                OrElse Taste = ChrW(8) Then ' nur die Zahlen von 0 bis 9 und Backspace 
+                OrElse Taste = ControlChars.Back Then ' nur die Zahlen von 0 bis 9 und Backspace 
 
             ' Taste durchlassen   
         ElseIf Taste = ","c Then
 
         Else
             ' Taste nicht durchlassen 
-            e.KeyChar = Chr(0)
+            e.KeyChar = ControlChars.NullChar
         End If
 
     End Sub
@@ -81,13 +82,13 @@ Public Class frmMain
         'Tasten von 0 bis 9, sowie Backspace 
         ' werden durchgelassen        
         If (Taste >= "0"c AndAlso Taste <= "9"c) _
-                OrElse Taste = ChrW(8) Then ' nur die Zahlen von 0 bis 9 und Backspace 
+                OrElse Taste = ControlChars.Back Then ' nur die Zahlen von 0 bis 9 und Backspace 
 
             ' Taste durchlassen   
 
         Else
             ' Taste nicht durchlassen 
-            e.KeyChar = Chr(0)
+            e.KeyChar = ControlChars.NullChar
         End If
     End Sub
 
@@ -138,13 +139,13 @@ Public Class frmMain
         'Tasten von 0 bis 9, sowie Backspace 
         ' werden durchgelassen        
         If (Taste >= "0"c AndAlso Taste <= "9"c) _
-                OrElse Taste = ChrW(8) Then ' nur die Zahlen von 0 bis 9 und Backspace 
+                OrElse Taste = ControlChars.Back Then ' nur die Zahlen von 0 bis 9 und Backspace 
 
             ' Taste durchlassen   
 
         Else
             ' Taste nicht durchlassen 
-            e.KeyChar = Chr(0)
+            e.KeyChar = ControlChars.NullChar
         End If
     End Sub
 End Class
