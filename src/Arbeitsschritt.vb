@@ -273,7 +273,7 @@ Public Class Arbeitsschritt
 
     ''' <summary>
     ''' A line starting with % is a comment as a whole. Otherwise spaces (not tabs) separate the
-    ''' tokens, and ParseToc skips the empty tokens of doubled, leading or trailing spaces, so an
+    ''' tokens, and ParseToken skips the empty tokens of doubled, leading or trailing spaces, so an
     ''' empty line is read without a value. Values already set on this object are kept, so
     ''' parsing into a used object merges the lines. On False, the tokens read before the failure
     ''' stay stored.
@@ -309,7 +309,7 @@ Public Class Arbeitsschritt
                     parseString = parseString.Trim
 
                     'Geparsten String prüfen und verwerten
-                    If Not ParseToc(parseString) Then
+                    If Not ParseToken(parseString) Then
                         Return False
                     End If
 
@@ -326,8 +326,8 @@ Public Class Arbeitsschritt
         'Trimmen
         parseString = parseString.Trim
 
-        'ParseToc -> Boolean
-        Return Me.ParseToc(parseString)
+        'ParseToken -> Boolean
+        Return Me.ParseToken(parseString)
 
     End Function
 
@@ -335,61 +335,61 @@ Public Class Arbeitsschritt
     ''' The first character is the address letter, matched case-insensitively, and the rest is its
     ''' value. A repeated letter overwrites the earlier one, so "X1 X2" keeps 2.
     ''' </summary>
-    Private Function ParseToc(TocString As String) As Boolean
+    Private Function ParseToken(Token As String) As Boolean
 
         'Die einzelnen Bestandteile in Arbeitsschritt auf Basis der Adresszeichen abspeichern
         Dim AddressChar As Char
-        Dim Obj As String
+        Dim Wert As String
 
         'Leeres Token aus doppelten, führenden oder abschließenden Leerzeichen
-        If TocString = "" Then Return True
+        If Token = "" Then Return True
 
-        AddressChar = CChar(UCase(Left(TocString, 1)))
-        Obj = Mid(TocString, 2)
+        AddressChar = CChar(UCase(Left(Token, 1)))
+        Wert = Mid(Token, 2)
 
         ' Every letter that ToString writes is accepted; a comment line is taken by Parse.
         Try
             Select Case AddressChar
                 Case "N"
-                    Me.SatzNr.Value = Obj
+                    Me.SatzNr.Value = Wert
                 Case "M"
-                    Me.MCode.Value = Obj
+                    Me.MCode.Value = Wert
                 Case "G"
-                    Me.GCode.Value = Obj
+                    Me.GCode.Value = Wert
                 Case "T"
-                    Me.Tool.Value = Obj
+                    Me.Tool.Value = Wert
                 Case "X"
-                    Me.PointX.Value = Obj
+                    Me.PointX.Value = Wert
                 Case "Y"
-                    Me.PointY.Value = Obj
+                    Me.PointY.Value = Wert
                 Case "Z"
-                    Me.PointZ.Value = Obj
+                    Me.PointZ.Value = Wert
                 Case "I"
-                    Me.PointI.Value = Obj
+                    Me.PointI.Value = Wert
                 Case "J"
-                    Me.PointJ.Value = Obj
+                    Me.PointJ.Value = Wert
                 Case "K"
-                    Me.PointK.Value = Obj
+                    Me.PointK.Value = Wert
                 Case "F"
-                    Me.Vorschub.Value = Obj
+                    Me.Vorschub.Value = Wert
                 Case "S"
-                    Me.Spindel.Value = Obj
+                    Me.Spindel.Value = Wert
                 Case "R"
-                    Me.Radius.Value = Obj
+                    Me.Radius.Value = Wert
                 Case "A"
-                    Me.WinkelYA.Value = Obj
+                    Me.WinkelYA.Value = Wert
                 Case "B"
-                    Me.WinkelXB.Value = Obj
+                    Me.WinkelXB.Value = Wert
                 Case "U"
-                    Me.PointU.Value = Obj
+                    Me.PointU.Value = Wert
                 Case "V"
-                    Me.PointV.Value = Obj
+                    Me.PointV.Value = Wert
                 Case "W"
-                    Me.PointW.Value = Obj
+                    Me.PointW.Value = Wert
                 Case Else
                     ' A modal message box is shown for each rejected token, and parsing of the line
                     ' stops.
-                    MsgBox("Unbekante Anweisung im Quelltext gefunden: " & TocString & " in Zeile " & Me.SatzNr.ToString, MsgBoxStyle.Critical)
+                    MsgBox("Unbekante Anweisung im Quelltext gefunden: " & Token & " in Zeile " & Me.SatzNr.ToString, MsgBoxStyle.Critical)
                     Return False
             End Select
         Catch ex As FormatException
